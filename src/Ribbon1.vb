@@ -152,7 +152,7 @@ Public Class Ribbon1
 
     Private Sub Button9_Click(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
 
-        Dim f As New Form6
+        Dim f As New 二维码卡片
         f.Show()
     End Sub
 

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class Form10
+Partial Class 拖拽效果
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.

@@ -1,0 +1,3 @@
+Public Class tiaoma
+    Inherits Form
+End Class

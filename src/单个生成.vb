@@ -1,0 +1,3 @@
+Public Class 单个生成
+    Inherits Form
+End Class

@@ -1,0 +1,3 @@
+Public Class 批量生成卡片
+    Inherits Form
+End Class

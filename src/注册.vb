@@ -1,0 +1,3 @@
+Public Class 注册
+    Inherits Form
+End Class
