@@ -325,8 +325,8 @@ Public Class 批量生成
         Next
     End Function
     ''' <summary>
-    ''' Every value is preceded by the separator, and the first character is then dropped, e.g. "|"
-    ''' with A, B gives "|A|B", then "A|B".
+    ''' Every value is preceded by the separator, and the separator is then dropped from the start,
+    ''' e.g. "|" with A, B gives "|A|B", then "A|B"; for 换行符 both characters of vbCrLf go.
     ''' </summary>
     Public Function join_rng(ByVal rng As Range, ByVal split_str As String, ByVal biaoti As Boolean) As String
         Dim join_str As String = ""
@@ -363,10 +363,10 @@ Public Class 批量生成
                 End If
             Next
         End If
-        ' An empty join makes Len - 1 negative, Right throws, and an empty string is returned, so
+        ' An empty join makes the length negative, Right throws, and an empty string is returned, so
         ' the caller skips the row.
         Try
-            myfenge = Microsoft.VisualBasic.Right(join_str, Len(join_str) - 1)
+            myfenge = Microsoft.VisualBasic.Right(join_str, Len(join_str) - IIf(split_str = "换行符", 2, 1))
         Catch
             myfenge = ""
         End Try

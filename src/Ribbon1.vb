@@ -334,6 +334,23 @@ Public Class Ribbon1
                 export_add_pic(qrsize, mypicture_path, qrcode_pic, rng2, timestam, "自动2")
             End If
         End If
+        ''条形码
+        If Globals.Ribbons.Ribbon1.CheckBox4.Checked = True Then
+            Dim rng As Microsoft.Office.Interop.Excel.Range = xlapp.Range(Trim(Globals.Ribbons.Ribbon1.EditBox8.Text))
+            If Not rng Is Nothing Then
+                Dim tmmsg As String = ""
+                tmmsg = join_rng(rng.Address(), split_str)
+                Dim rng2 As Microsoft.Office.Interop.Excel.Range = xlapp.Range(Globals.Ribbons.Ribbon1.EditBox7.Text)
+                ''清除已有的自动条形码（批量生成的 "条码" 图片保留）
+                For Each sp As Object In xlapp.ActiveSheet.shapes
+                    If Left(sp.Name, 4) = "条码自动" Then
+                        sp.Delete()
+                    End If
+                Next
+                Dim tiaoma_pic As System.Drawing.Bitmap = tiaoma_create(tmmsg)
+                tiaoma_add_pic(tiaoma_pic, rng2, "自动" & timestam)
+            End If
+        End If
         xlapp.ScreenUpdating = True
 
         ''次数判定类

@@ -92,15 +92,14 @@ Public Class 二维码卡片
                         If i = 0 Then
                             r_to = 0
                         Else
-                            ' For a multi-cell code area the step is reduced by its height minus
-                            ' one. Example: 5-row cards, 1-row gap, a 2-row area, i = 1 gives 6 -
-                            ' 1 = 5. The first card (i = 0) is never offset.
-                            r_to = i * (card_rows + line_rows) - (data_rng.Rows.Count - 1)
+                            ' A multi-cell code area steps by whole cards too. Example: 5-row cards,
+                            ' 1-row gap, i = 1 gives 6. The first card (i = 0) is never offset.
+                            r_to = i * (card_rows + line_rows)
                         End If
                         If j = 0 Then
                             c_to = 0
                         Else
-                            c_to = j * (card_cols + line_cols) - (data_rng.Columns.Count - 1)
+                            c_to = j * (card_cols + line_cols)
                         End If
                         rng_to = data_rng.Offset(r_to, c_to)
                     Else
@@ -245,12 +244,12 @@ Public Class 二维码卡片
                     If x = 0 Then
                         r_to = 0
                     Else
-                        r_to = x * (datarow + splitrow) - (data_rng.Rows.Count - 1)
+                        r_to = x * (datarow + splitrow)
                     End If
                     If y = 0 Then
                         c_to = 0
                     Else
-                        c_to = y * (datacol + splitcol) - (data_rng.Columns.Count - 1)
+                        c_to = y * (datacol + splitcol)
                     End If
 
                     mrng = data_rng.Offset(r_to, c_to)

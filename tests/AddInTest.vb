@@ -20,6 +20,7 @@ Public MustInherit Class AddInTest
             Ribbon = 速码工具.Globals.Ribbons.Ribbon1
         End If
         TrialCount = Nothing
+        Messages.Clear()
         For Each check In {Ribbon.CheckBox1, Ribbon.CheckBox2, Ribbon.CheckBox4}
             check.Checked = False
         Next
@@ -84,6 +85,12 @@ Public MustInherit Class AddInTest
         reader.Options.CharacterSet = "UTF-8"
         Dim result = reader.Decode(New Bitmap(picture))
         Return If(result Is Nothing, Nothing, result.Text.TrimStart(ChrW(&HFEFF)))
+    End Function
+
+    Protected Shared Function SaveTemp(ByVal picture As Image) As String
+        Dim file = IO.Path.GetTempFileName()
+        picture.Save(file)
+        Return file
     End Function
 
     Protected Shared Function Pictures(ByVal sheet As Excel.Worksheet) As List(Of Excel.Shape)

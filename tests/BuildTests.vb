@@ -11,16 +11,4 @@ Public Class BuildTests
         Answering(Sub() Ribbon.Button5.PerformClick())
         Assert.That(Pictures(sheet).Select(Function(p) p.Name), [Is].EqualTo({"Logo"}))
     End Sub
-
-    <Test>
-    Public Sub Probe()
-        Answering(Sub() MsgBox("hello"), "OK")
-        Assert.That(Messages, [Is].EqualTo({"hello"}))
-    End Sub
-
-    Private Shared Function SaveTemp(ByVal picture As Image) As String
-        Dim file = IO.Path.GetTempFileName()
-        picture.Save(file)
-        Return file
-    End Function
 End Class

@@ -211,6 +211,9 @@ Namespace Microsoft.Office.Interop.Excel
         ''' <summary>Puts the clipboard's image at the selected cell and selects the new picture.</summary>
         Public Sub Paste()
             Dim image = Clipboard.GetImage()
+            ' Mono's X11 clipboard keeps a picture set in this process (XplatUIX11.Clipboard) but never hands it back.
+            Dim store = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")?.GetField("Clipboard", System.Reflection.BindingFlags.Static Or System.Reflection.BindingFlags.NonPublic)?.GetValue(Nothing)
+            If image Is Nothing AndAlso store IsNot Nothing Then image = store.GetType().GetMethod("GetImage").Invoke(store, Nothing)
             If image Is Nothing Then Throw New InvalidOperationException("The clipboard holds no picture.")
             Dim at As Range = If(TypeOf Selected Is Range, Selected, Range("A1"))
             Selected = Shapes.Add(New Bitmap(image), at.Left, at.Top, image.Width * 0.75, image.Height * 0.75)
