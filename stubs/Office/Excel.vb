@@ -129,12 +129,6 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
-
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return List.ToList().GetEnumerator()
         End Function
@@ -511,12 +505,6 @@ Namespace Microsoft.Office.Interop.Excel
             List.Add(shape)
             Return shape
         End Function
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
 
         ''' <summary>Walks a copy, so that a shape may be deleted inside the loop.</summary>
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
