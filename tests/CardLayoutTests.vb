@@ -1,11 +1,6 @@
 Public Class CardLayoutTests
     Inherits AddInTest
 
-    <SetUp>
-    Public Sub ForgetMessages()
-        Messages.Clear()
-    End Sub
-
     <Test>
     Public Sub LaysOutCardsThatTheQrCardFormFills()
         Dim sheet As Excel.Worksheet = App.Worksheets(1), data As Excel.Worksheet = App.Worksheets(2)

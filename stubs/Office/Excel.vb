@@ -336,10 +336,6 @@ Namespace Microsoft.Office.Interop.Excel
                 Dim n = CInt(RowIndex)
                 If Kind = Kinds.Rows Then Return Span(First.R1 + n - 1, First.C1, First.R1 + n - 1, First.C2)
                 If Kind = Kinds.Columns Then Return Span(First.R1, First.C1 + n - 1, First.R2, First.C1 + n - 1)
-                If ColumnIndex Is Nothing Then
-                    Dim width = First.C2 - First.C1 + 1
-                    Return Span(First.R1 + (n - 1) \ width, First.C1 + (n - 1) Mod width, First.R1 + (n - 1) \ width, First.C1 + (n - 1) Mod width)
-                End If
                 Return Span(First.R1 + n - 1, First.C1 + CInt(ColumnIndex) - 1, First.R1 + n - 1, First.C1 + CInt(ColumnIndex) - 1)
             End Get
         End Property
