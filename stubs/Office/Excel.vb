@@ -101,6 +101,7 @@ Namespace Microsoft.Office.Interop.Excel
             Controls.AddRange({ok, cancel, Answer, New Label With {.Text = prompt, .Dock = DockStyle.Top, .Height = 40}})
             AcceptButton = ok
             CancelButton = cancel
+            ActiveControl = Answer
         End Sub
     End Class
 
