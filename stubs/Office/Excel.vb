@@ -16,7 +16,7 @@ Namespace Microsoft.Office.Interop.Excel
 
         ''' <summary>Excel starts with a new workbook of three sheets.</summary>
         Public Sub New()
-            ActiveWorkbook = New Workbook(Me)
+            ActiveWorkbook = New Workbook()
             For Each name In {"Sheet1", "Sheet2", "Sheet3"}
                 ActiveWorkbook.Worksheets.List.Add(New Worksheet(Me, name))
             Next
@@ -107,11 +107,7 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Class Workbook
         Friend Active As Worksheet
-        Public ReadOnly Property Worksheets As Sheets
-
-        Friend Sub New(ByVal app As Application)
-            Worksheets = New Sheets()
-        End Sub
+        Public ReadOnly Property Worksheets As New Sheets
     End Class
 
     Public Class Sheets
@@ -159,7 +155,7 @@ Namespace Microsoft.Office.Interop.Excel
         Friend Sub New(ByVal app As Application, ByVal name As String)
             Me.App = app
             Me.Name = name
-            Shapes = New Shapes(Me)
+            Shapes = New Shapes()
             Selected = Range("A1")
         End Sub
 
@@ -206,9 +202,11 @@ Namespace Microsoft.Office.Interop.Excel
         ''' <summary>Puts the clipboard's image at the selected cell and selects the new picture.</summary>
         Public Sub Paste()
             Dim image = Clipboard.GetImage()
-            ' Mono's X11 clipboard keeps a picture set in this process (XplatUIX11.Clipboard) but never hands it back.
-            Dim store = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")?.GetField("Clipboard", System.Reflection.BindingFlags.Static Or System.Reflection.BindingFlags.NonPublic)?.GetValue(Nothing)
-            If image Is Nothing AndAlso store IsNot Nothing Then image = store.GetType().GetMethod("GetImage").Invoke(store, Nothing)
+            If image Is Nothing Then
+                ' Mono's X11 clipboard keeps a picture set in this process (XplatUIX11.Clipboard) but never hands it back.
+                Dim store = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")?.GetField("Clipboard", System.Reflection.BindingFlags.Static Or System.Reflection.BindingFlags.NonPublic)?.GetValue(Nothing)
+                If store IsNot Nothing Then image = store.GetType().GetMethod("GetImage").Invoke(store, Nothing)
+            End If
             If image Is Nothing Then Throw New InvalidOperationException("The clipboard holds no picture.")
             Dim at As Range = If(TypeOf Selected Is Range, Selected, Range("A1"))
             Selected = Shapes.Add(New Bitmap(image), at.Left, at.Top, image.Width * 0.75, image.Height * 0.75)
@@ -482,12 +480,7 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Class Shapes
         Implements IEnumerable
-        Private ReadOnly Sheet As Worksheet
         Private ReadOnly List As New List(Of Shape)
-
-        Friend Sub New(ByVal sheet As Worksheet)
-            Me.Sheet = sheet
-        End Sub
 
         ''' <summary>Reads the picture into memory, so the file may be deleted right after.</summary>
         Public Function AddPicture(ByVal Filename As String, ByVal LinkToFile As Object, ByVal SaveWithDocument As Object,
