@@ -58,22 +58,26 @@ Public Class 批量生成
         Dim msgbox_result As MsgBoxResult
         ' One image per selected row. myq counts every row, including rows skipped as empty, so
         ' file numbers follow row position.
-        For xr = rng.Row To rng.Row + rng.Rows.Count - 1
-            myq = myq + 1
-            rr = xlapp.ActiveSheet.cells(xr, rng.Column)
-            cc = rr.resize(1, rng_cols)
-            fenge = join_rng(cc, ComboBox5.Text, biaoti) '多单元格数据组合
-            If fenge <> "" Then
-                ' ComboBox4's index 0 to 3 maps to L, M, Q, H in Create_qrcode, so its items must
-                ' stay in that order.
-                qrcode_pic = Create_qrcode(fenge, "Byte", 4, 0, ComboBox4.SelectedIndex, mypicture_path, "UTF8", TextBox1.Text, biankuang)
-                ' The last selected column is the anchor cell; the picture goes ComboBox1 columns
-                ' to the right of it.
-                export_add_pic(myq, mypicture_path, qrcode_pic, xlapp.ActiveSheet.cells(xr, rng.Column + rng.Columns.Count - 1), thisnowtime)
-            End If
+        Try
+            For xr = rng.Row To rng.Row + rng.Rows.Count - 1
+                myq = myq + 1
+                rr = xlapp.ActiveSheet.cells(xr, rng.Column)
+                cc = rr.resize(1, rng_cols)
+                fenge = join_rng(cc, ComboBox5.Text, biaoti) '多单元格数据组合
+                If fenge <> "" Then
+                    ' ComboBox4's index 0 to 3 maps to L, M, Q, H in Create_qrcode, so its items must
+                    ' stay in that order.
+                    qrcode_pic = Create_qrcode(fenge, "Byte", 4, 0, ComboBox4.SelectedIndex, mypicture_path, "UTF8", IIf(CheckBox1.Checked, TextBox1.Text, ""), biankuang)
+                    ' The last selected column is the anchor cell; the picture goes ComboBox1 columns
+                    ' to the right of it.
+                    export_add_pic(myq, mypicture_path, qrcode_pic, xlapp.ActiveSheet.cells(xr, rng.Column + rng.Columns.Count - 1), thisnowtime)
+                    qrcode_pic.Dispose()
+                End If
 
-        Next
-        xlapp.ScreenUpdating = True
+            Next
+        Finally
+            xlapp.ScreenUpdating = True
+        End Try
 
 
         msgbox_result = MsgBox("所有二维码保存在以下路径" & Chr(13) & Chr(10) & mypicture_path & "二维码" & Chr(13) & Chr(10) & "打开查看吗？", MsgBoxStyle.YesNo)
@@ -175,6 +179,9 @@ Public Class 批量生成
             Dim g As Graphics = Graphics.FromImage(img)
             g.DrawImage(img, 0, 0, img.Width, img.Height)
             g.DrawImage(QrLogoImg, Qrlogotop, Qrlogoleft, QrLogoImgWidth, QRLogoImgHeight)
+            g.Dispose()
+            QrLogoImg.Dispose()
+            Pic.Dispose()
         End If
         ' The margin is added after the logo, so the logo stays centred on the code.
         If picblank <> 0 Then
@@ -215,6 +222,7 @@ Public Class 批量生成
         g.Clear(Color.White)
         g.DrawRectangle(New Pen(Color.White), New System.Drawing.Rectangle(blank_width, blank_width, bigImg.Width, bigImg.Height))
         g.DrawImage(QrImg, New PointF(blank_width, blank_width))
+        g.Dispose()
         Return bigImg
     End Function
     ''' <summary>

@@ -139,79 +139,82 @@ Public Class 多表生成
 
         '临时屏蔽屏幕刷新
         xlapp.ScreenUpdating = False
+        Try
+            source_rng_add = Me.TextBox2.Text
+            target_rng_add = Me.TextBox3.Text
 
-        source_rng_add = Me.TextBox2.Text
-        target_rng_add = Me.TextBox3.Text
-
-        If source_rng_add = "" Then
-            MsgBox("请选择数据区域地址！")
-            Exit Sub
-        End If
-
-        If target_rng_add = "" Then
-            MsgBox("请选择二维码插入单元格！")
-            Exit Sub
-        End If
-
-        If ListBox2.Items.Count = 0 Then
-            MsgBox("请选择需要插入二维码的Sheet")
-            Exit Sub
-        End If
-
-        Dim mysheet As Excel.Worksheet
-        Dim myrng As Excel.Range
-
-        qr_msg = ""
-        output_path = DateDiff("s", "1970-1-1 0:0:0", Now)
-        For j As Integer = 0 To ListBox2.Items.Count - 1
-            mysheet = xlapp.Worksheets(ListBox2.Items(j))
-
-            ' Excel cannot select a hidden sheet, so the sheet is shown before mysheet.Select and
-            ' the paste below.
-            If mysheet.Visible = Excel.XlSheetVisibility.xlSheetHidden Then
-                mysheet.Visible = Excel.XlSheetVisibility.xlSheetVisible
+            If source_rng_add = "" Then
+                MsgBox("请选择数据区域地址！")
+                Exit Sub
             End If
-            ' The data address is read again on every sheet. Cells are joined in Range enumeration
-            ' order.
-            qr_msg = join_rng(mysheet.Range(TextBox2.Text, ), ComboBox5.Text)
-            ' Index 0 to 3 maps to L, M, Q, H in the same order as the dropdown items. Version -1
-            ' lets QRCoder choose the size, and each module is 15 pixels. An empty icon path means
-            ' no logo.
-            qrcode = Qrcoderdll_create(qr_msg, ComboBox4.SelectedIndex, -1, 15, Color.Black, Color.White, "", 15, 5, 0)
 
-            ' Paste reads the clipboard, so the image must be set fresh for each sheet.
-            My.Computer.Clipboard.Clear()
-            My.Computer.Clipboard.SetImage(qrcode)
+            If target_rng_add = "" Then
+                MsgBox("请选择二维码插入单元格！")
+                Exit Sub
+            End If
 
-            myrng = mysheet.Range(TextBox3.Text, )
-            ' Select and Paste act on the active sheet, so the sheet must be activated first.
-            mysheet.Select()
-            '删除原有二维码
-            For Each temp_sheet In xlapp.ActiveSheet.shapes
-                ' Only shapes whose name starts with "Qrcode" are removed. The name set below must
-                ' keep this prefix.
-                If Strings.Left(temp_sheet.name, 6) = "Qrcode" Then
-                    temp_sheet.Delete()
-                Else
+            If ListBox2.Items.Count = 0 Then
+                MsgBox("请选择需要插入二维码的Sheet")
+                Exit Sub
+            End If
+
+            Dim mysheet As Excel.Worksheet
+            Dim myrng As Excel.Range
+
+            qr_msg = ""
+            output_path = DateDiff("s", "1970-1-1 0:0:0", Now)
+            For j As Integer = 0 To ListBox2.Items.Count - 1
+                mysheet = xlapp.Worksheets(ListBox2.Items(j))
+
+                ' Excel cannot select a hidden sheet, so the sheet is shown before mysheet.Select and
+                ' the paste below.
+                If mysheet.Visible = Excel.XlSheetVisibility.xlSheetHidden Then
+                    mysheet.Visible = Excel.XlSheetVisibility.xlSheetVisible
                 End If
+                ' The data address is read again on every sheet. Cells are joined in Range enumeration
+                ' order.
+                qr_msg = join_rng(mysheet.Range(TextBox2.Text, ), ComboBox5.Text)
+                ' Index 0 to 3 maps to L, M, Q, H in the same order as the dropdown items. Version -1
+                ' lets QRCoder choose the size, and each module is 15 pixels. An empty icon path means
+                ' no logo.
+                qrcode = Qrcoderdll_create(qr_msg, ComboBox4.SelectedIndex, -1, 15, Color.Black, Color.White, "", 15, 5, 0)
+
+                ' Paste reads the clipboard, so the image must be set fresh for each sheet.
+                My.Computer.Clipboard.Clear()
+                My.Computer.Clipboard.SetImage(qrcode)
+
+                myrng = mysheet.Range(TextBox3.Text, )
+                ' Select and Paste act on the active sheet, so the sheet must be activated first.
+                mysheet.Select()
+                '删除原有二维码
+                For Each temp_sheet In xlapp.ActiveSheet.shapes
+                    ' Only shapes whose name starts with "Qrcode" are removed. The name set below must
+                    ' keep this prefix.
+                    If Strings.Left(temp_sheet.name, 6) = "Qrcode" Then
+                        temp_sheet.Delete()
+                    Else
+                    End If
+                Next
+                myrng.Select()
+                mysheet.Paste()
+                With xlapp.Selection
+                    .name = "Qrcode" & xlapp.ActiveSheet.name
+                    ' 1 is xlMoveAndSize, so the picture follows the cell when rows or columns are
+                    ' resized.
+                    .Placement = 1
+                    ' Unlocking the aspect ratio lets height and width both match the cell, which may
+                    ' be merged and not square.
+                    .ShapeRange.LockAspectRatio = 0
+                    .Top = myrng.Top
+                    .Left = myrng.Left
+                    .Height = myrng.Height
+                    .Width = myrng.Width
+                End With
+                qrcode.Dispose()
             Next
-            myrng.Select()
-            mysheet.Paste()
-            With xlapp.Selection
-                .name = "Qrcode" & xlapp.ActiveSheet.name
-                ' 1 is xlMoveAndSize, so the picture follows the cell when rows or columns are
-                ' resized.
-                .Placement = 1
-                ' Unlocking the aspect ratio lets height and width both match the cell, which may
-                ' be merged and not square.
-                .ShapeRange.LockAspectRatio = 0
-                .Top = myrng.Top
-                .Left = myrng.Left
-                .Height = myrng.Height
-                .Width = myrng.Width
-            End With
-        Next
-        xlapp.ScreenUpdating = True
+        Finally
+            xlapp.ScreenUpdating = True
+        End Try
         MsgBox("完成！")
 
     End Sub

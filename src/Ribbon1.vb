@@ -1,9 +1,9 @@
 Imports Microsoft.Office.Tools.Ribbon
 
 Public Class Ribbon1
-    Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Long
-    Public Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) As Long
-    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lplFilename As String) As Long
+    Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
+    Public Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) As Integer
+    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lplFilename As String) As Integer
     Public Shared Function WriteOneString(ByVal section As String, ByVal key As String, ByVal value As String, ByVal filename As String) As Long
 
 
@@ -283,75 +283,81 @@ Public Class Ribbon1
 
         If Globals.Ribbons.Ribbon1.CheckBox1.Checked = 0 And Globals.Ribbons.Ribbon1.CheckBox2.Checked = 0 And Globals.Ribbons.Ribbon1.CheckBox4.Checked = 0 Then Exit Sub
         xlapp.ScreenUpdating = False
-        ''数据源1
-        Dim split_str As String = getsplit_str(Globals.Ribbons.Ribbon1.DropDown1.Items(Globals.Ribbons.Ribbon1.DropDown1.SelectedItemIndex).Label)
-        Dim correct_level As Short = 1
-        correct_level = getcorrectlevel(Globals.Ribbons.Ribbon1.DropDown3.Items(Globals.Ribbons.Ribbon1.DropDown3.SelectedItemIndex).Label)
-        Dim qrsize As String
-        ''获取选中的尺寸
-        qrsize = Globals.Ribbons.Ribbon1.DropDown2.SelectedItem.Label
-        Dim mypicture_path As String = My.Computer.FileSystem.SpecialDirectories.MyPictures & "\"
+        Try
+            ''数据源1
+            Dim split_str As String = getsplit_str(Globals.Ribbons.Ribbon1.DropDown1.Items(Globals.Ribbons.Ribbon1.DropDown1.SelectedItemIndex).Label)
+            Dim correct_level As Short = 1
+            correct_level = getcorrectlevel(Globals.Ribbons.Ribbon1.DropDown3.Items(Globals.Ribbons.Ribbon1.DropDown3.SelectedItemIndex).Label)
+            Dim qrsize As String
+            ''获取选中的尺寸
+            qrsize = Globals.Ribbons.Ribbon1.DropDown2.SelectedItem.Label
+            Dim mypicture_path As String = My.Computer.FileSystem.SpecialDirectories.MyPictures & "\"
 
-        Dim timestam As Long
-        timestam = DateDiff("s", "1970-1-1 0:0:0", Now)
-        If Globals.Ribbons.Ribbon1.CheckBox1.Checked = True Then
-            Dim rng As Microsoft.Office.Interop.Excel.Range = xlapp.Range(Trim(Globals.Ribbons.Ribbon1.EditBox2.Text))
+            Dim timestam As Long
+            timestam = DateDiff("s", "1970-1-1 0:0:0", Now)
+            If Globals.Ribbons.Ribbon1.CheckBox1.Checked = True Then
+                Dim rng As Microsoft.Office.Interop.Excel.Range = xlapp.Range(Trim(Globals.Ribbons.Ribbon1.EditBox2.Text))
 
-            If Not rng Is Nothing Then
-                Dim qrmsg As String = ""
-                qrmsg = join_rng(rng.Address(), split_str)
-                Dim qrcode_pic As System.Drawing.Bitmap = Qrcoderdll_create(qrmsg, correct_level, -1, 15, System.Drawing.Color.Black, System.Drawing.Color.White, "", 15, 5, 0)
+                If Not rng Is Nothing Then
+                    Dim qrmsg As String = ""
+                    qrmsg = join_rng(rng.Address(), split_str)
+                    Dim qrcode_pic As System.Drawing.Bitmap = Qrcoderdll_create(qrmsg, correct_level, -1, 15, System.Drawing.Color.Black, System.Drawing.Color.White, "", 15, 5, 0)
 
-                ''添加图片
+                    ''添加图片
 
-                Dim rng2 As Microsoft.Office.Interop.Excel.Range = xlapp.Range(Globals.Ribbons.Ribbon1.EditBox1.Text)
-                ''清除已有的所有_图片
-                For Each sp As Object In xlapp.ActiveSheet.shapes
-                    If Left(sp.Name, 3) = "自动1" Then
-                        sp.Delete()
-                    End If
-                Next
-                export_add_pic(qrsize, mypicture_path, qrcode_pic, rng2, timestam, "自动1")
+                    Dim rng2 As Microsoft.Office.Interop.Excel.Range = xlapp.Range(Globals.Ribbons.Ribbon1.EditBox1.Text)
+                    ''清除已有的所有_图片
+                    For Each sp As Object In xlapp.ActiveSheet.shapes
+                        If Left(sp.Name, 3) = "自动1" Then
+                            sp.Delete()
+                        End If
+                    Next
+                    export_add_pic(qrsize, mypicture_path, qrcode_pic, rng2, timestam, "自动1")
+                    qrcode_pic.Dispose()
+                End If
             End If
-        End If
-        ''数据源2
-        If Globals.Ribbons.Ribbon1.CheckBox2.Checked = True Then
-            Dim rng As Microsoft.Office.Interop.Excel.Range = xlapp.Range(Trim(Globals.Ribbons.Ribbon1.EditBox4.Text))
-            If Not rng Is Nothing Then
-                Dim qrmsg As String = ""
-                qrmsg = join_rng(rng.Address(), split_str)
-                Dim qrcode_pic As System.Drawing.Bitmap = Qrcoderdll_create(qrmsg, correct_level, -1, 15, System.Drawing.Color.Black, System.Drawing.Color.White, "", 15, 5, 0)
+            ''数据源2
+            If Globals.Ribbons.Ribbon1.CheckBox2.Checked = True Then
+                Dim rng As Microsoft.Office.Interop.Excel.Range = xlapp.Range(Trim(Globals.Ribbons.Ribbon1.EditBox4.Text))
+                If Not rng Is Nothing Then
+                    Dim qrmsg As String = ""
+                    qrmsg = join_rng(rng.Address(), split_str)
+                    Dim qrcode_pic As System.Drawing.Bitmap = Qrcoderdll_create(qrmsg, correct_level, -1, 15, System.Drawing.Color.Black, System.Drawing.Color.White, "", 15, 5, 0)
 
-                ''添加图片
+                    ''添加图片
 
-                Dim rng2 As Microsoft.Office.Interop.Excel.Range = xlapp.Range(Globals.Ribbons.Ribbon1.EditBox3.Text)
-                ''清除已有的所有_图片
-                For Each sp As Object In xlapp.ActiveSheet.shapes
-                    If Left(sp.Name, 3) = "自动2" Then
-                        sp.Delete()
-                    End If
-                Next
-                export_add_pic(qrsize, mypicture_path, qrcode_pic, rng2, timestam, "自动2")
+                    Dim rng2 As Microsoft.Office.Interop.Excel.Range = xlapp.Range(Globals.Ribbons.Ribbon1.EditBox3.Text)
+                    ''清除已有的所有_图片
+                    For Each sp As Object In xlapp.ActiveSheet.shapes
+                        If Left(sp.Name, 3) = "自动2" Then
+                            sp.Delete()
+                        End If
+                    Next
+                    export_add_pic(qrsize, mypicture_path, qrcode_pic, rng2, timestam, "自动2")
+                    qrcode_pic.Dispose()
+                End If
             End If
-        End If
-        ''条形码
-        If Globals.Ribbons.Ribbon1.CheckBox4.Checked = True Then
-            Dim rng As Microsoft.Office.Interop.Excel.Range = xlapp.Range(Trim(Globals.Ribbons.Ribbon1.EditBox8.Text))
-            If Not rng Is Nothing Then
-                Dim tmmsg As String = ""
-                tmmsg = join_rng(rng.Address(), split_str)
-                Dim rng2 As Microsoft.Office.Interop.Excel.Range = xlapp.Range(Globals.Ribbons.Ribbon1.EditBox7.Text)
-                ''清除已有的自动条形码（批量生成的 "条码" 图片保留）
-                For Each sp As Object In xlapp.ActiveSheet.shapes
-                    If Left(sp.Name, 4) = "条码自动" Then
-                        sp.Delete()
-                    End If
-                Next
-                Dim tiaoma_pic As System.Drawing.Bitmap = tiaoma_create(tmmsg)
-                tiaoma_add_pic(tiaoma_pic, rng2, "自动" & timestam)
+            ''条形码
+            If Globals.Ribbons.Ribbon1.CheckBox4.Checked = True Then
+                Dim rng As Microsoft.Office.Interop.Excel.Range = xlapp.Range(Trim(Globals.Ribbons.Ribbon1.EditBox8.Text))
+                If Not rng Is Nothing Then
+                    Dim tmmsg As String = ""
+                    tmmsg = join_rng(rng.Address(), split_str)
+                    Dim rng2 As Microsoft.Office.Interop.Excel.Range = xlapp.Range(Globals.Ribbons.Ribbon1.EditBox7.Text)
+                    ''清除已有的自动条形码（批量生成的 "条码" 图片保留）
+                    For Each sp As Object In xlapp.ActiveSheet.shapes
+                        If Left(sp.Name, 4) = "条码自动" Then
+                            sp.Delete()
+                        End If
+                    Next
+                    Dim tiaoma_pic As System.Drawing.Bitmap = tiaoma_create(tmmsg)
+                    tiaoma_add_pic(tiaoma_pic, rng2, "自动" & timestam)
+                    tiaoma_pic.Dispose()
+                End If
             End If
-        End If
-        xlapp.ScreenUpdating = True
+        Finally
+            xlapp.ScreenUpdating = True
+        End Try
 
         ''次数判定类
         If Globals.Ribbons.Ribbon1.CheckBox1.Checked = True Or Globals.Ribbons.Ribbon1.CheckBox2.Checked = True Or Globals.Ribbons.Ribbon1.CheckBox4.Checked = True Then

@@ -50,6 +50,8 @@ Public Class 识别二维码
         Catch
             resultCode = Nothing
             Return resultCode.Text
+        Finally
+            barImg.Dispose()
         End Try
     End Function
 

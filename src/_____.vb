@@ -32,83 +32,87 @@ Public Class 二维码卡片
                 End If
             End If
 
-            ' Screen updating stays off for the whole loop and is turned back on only after the
-            ' last card.
+            ' Screen updating stays off for the whole loop and is turned back on after the last
+            ' card, or when an error stops the run.
             xlapp.ScreenUpdating = False
-            Dim card_rng As Excel.Range
-            card_rng = xlapp.Union(xlapp.ActiveSheet.range(TextBox2.Text), xlapp.ActiveSheet.range(TextBox3.Text))
-            If card_rng Is Nothing Then
-                MsgBox("请确认二维码存放区域位置是否在左上角第一个卡片中！！")
-            End If
-            '删除所有现存的二维码
-            For Each sh In xlapp.ActiveSheet.shapes
-                ' Any shape whose name starts with "卡片" is removed here, which is a wider match
-                ' than Button9 uses.
-                If Strings.Left(sh.Name, 2) = "卡片" Then
-                    sh.Delete()
+            Try
+                Dim card_rng As Excel.Range
+                card_rng = xlapp.Union(xlapp.ActiveSheet.range(TextBox2.Text), xlapp.ActiveSheet.range(TextBox3.Text))
+                If card_rng Is Nothing Then
+                    MsgBox("请确认二维码存放区域位置是否在左上角第一个卡片中！！")
                 End If
-            Next
-            '读取所有的变量
-            Dim card_rows, card_cols, line_rows, line_cols, col_cards As Int16
-            card_rows = Convert.ToInt16(ComboBox7.Text)
-            card_cols = Convert.ToInt16(ComboBox6.Text)
-            line_rows = Convert.ToInt16(ComboBox1.Text)
-            line_cols = Convert.ToInt16(ComboBox2.Text)
-            col_cards = Convert.ToInt16(ComboBox3.Text)
-            Dim qrcode_address As String
-            qrcode_address = TextBox2.Text
-            Dim qrcode_rng, data_rng As Excel.Range
-            xlapp.ActiveSheet.range(TextBox2.Text).select()
-            qrcode_rng = xlapp.Selection
-            xlapp.ActiveSheet.range(TextBox3.Text).select()
-            ' Despite the name, data_rng ends up holding the code cell chosen with Button4
-            ' (TextBox3). Pictures are placed by offsetting this range. The data cells are read
-            ' again inside join_rng from TextBox2.
-            data_rng = xlapp.Selection
-            '计算二维码行列数
-            Dim row_cards As Int16
-            ' The card count down the sheet comes from the used range: (used rows + gap) / (card
-            ' rows + gap), floored, because the last card has no gap below it. Example: 23 used
-            ' rows, 5-row cards, 1-row gap gives (23 + 1) / 6 = 4 rows of cards.
-            row_cards = Math.Floor((xlapp.ActiveSheet.usedrange.rows.count + line_rows) / (card_rows + line_rows))
-            ''''用于循环生成二维码的时候的参数集合
-            Dim msg As String
-            Dim recode As String
-            Dim qrcode_pic As Bitmap
-            Dim rng_to As Excel.Range
-            ' Seconds since 1970, counted on the local clock. It is taken once, so every card in a
-            ' run gets the same value.
-            recode = DateDiff("s", "1970-1-1 0:0:0", Now)
-            For i = 0 To row_cards - 1
-                For j = 0 To col_cards - 1
-                    msg = join_rng(qrcode_address, IIf(ComboBox5.Text = "空格", " ", ComboBox5.Text), i, j, card_rows, card_cols, line_rows, line_cols)
-                    ' Version -1 lets QRCoder choose the smallest version that fits. The code uses
-                    ' 15 pixels per module. An empty icon path means no logo. False draws the
-                    ' image without the quiet zone.
-                    qrcode_pic = Qrcoderdll_create(msg, ComboBox4.SelectedIndex, -1, 15, Color.Black, Color.White, "", 15, 5, False)
-                    Dim pic_path As String = My.Computer.FileSystem.SpecialDirectories.MyPictures & "\"
-                    Dim r_to As Int16 = 0, c_to As Int16 = 0
-                    If data_rng.Cells.Count > 1 Then
-                        If i = 0 Then
-                            r_to = 0
-                        Else
-                            ' A multi-cell code area steps by whole cards too. Example: 5-row cards,
-                            ' 1-row gap, i = 1 gives 6. The first card (i = 0) is never offset.
-                            r_to = i * (card_rows + line_rows)
-                        End If
-                        If j = 0 Then
-                            c_to = 0
-                        Else
-                            c_to = j * (card_cols + line_cols)
-                        End If
-                        rng_to = data_rng.Offset(r_to, c_to)
-                    Else
-                        rng_to = data_rng.Offset(i * (card_rows + line_rows), j * (card_cols + line_cols))
+                '删除所有现存的二维码
+                For Each sh In xlapp.ActiveSheet.shapes
+                    ' Any shape whose name starts with "卡片" is removed here, which is a wider match
+                    ' than Button9 uses.
+                    If Strings.Left(sh.Name, 2) = "卡片" Then
+                        sh.Delete()
                     End If
-                    export_add_pic(pic_path, qrcode_pic, rng_to, recode)
                 Next
-            Next
-            xlapp.ScreenUpdating = True
+                '读取所有的变量
+                Dim card_rows, card_cols, line_rows, line_cols, col_cards As Int16
+                card_rows = Convert.ToInt16(ComboBox7.Text)
+                card_cols = Convert.ToInt16(ComboBox6.Text)
+                line_rows = Convert.ToInt16(ComboBox1.Text)
+                line_cols = Convert.ToInt16(ComboBox2.Text)
+                col_cards = Convert.ToInt16(ComboBox3.Text)
+                Dim qrcode_address As String
+                qrcode_address = TextBox2.Text
+                Dim qrcode_rng, data_rng As Excel.Range
+                xlapp.ActiveSheet.range(TextBox2.Text).select()
+                qrcode_rng = xlapp.Selection
+                xlapp.ActiveSheet.range(TextBox3.Text).select()
+                ' Despite the name, data_rng ends up holding the code cell chosen with Button4
+                ' (TextBox3). Pictures are placed by offsetting this range. The data cells are read
+                ' again inside join_rng from TextBox2.
+                data_rng = xlapp.Selection
+                '计算二维码行列数
+                Dim row_cards As Int16
+                ' The card count down the sheet comes from the used range: (used rows + gap) / (card
+                ' rows + gap), floored, because the last card has no gap below it. Example: 23 used
+                ' rows, 5-row cards, 1-row gap gives (23 + 1) / 6 = 4 rows of cards.
+                row_cards = Math.Floor((xlapp.ActiveSheet.usedrange.rows.count + line_rows) / (card_rows + line_rows))
+                ''''用于循环生成二维码的时候的参数集合
+                Dim msg As String
+                Dim recode As String
+                Dim qrcode_pic As Bitmap
+                Dim rng_to As Excel.Range
+                ' Seconds since 1970, counted on the local clock. It is taken once, so every card in a
+                ' run gets the same value.
+                recode = DateDiff("s", "1970-1-1 0:0:0", Now)
+                For i = 0 To row_cards - 1
+                    For j = 0 To col_cards - 1
+                        msg = join_rng(qrcode_address, IIf(ComboBox5.Text = "空格", " ", ComboBox5.Text), i, j, card_rows, card_cols, line_rows, line_cols)
+                        ' Version -1 lets QRCoder choose the smallest version that fits. The code uses
+                        ' 15 pixels per module. An empty icon path means no logo. False draws the
+                        ' image without the quiet zone.
+                        qrcode_pic = Qrcoderdll_create(msg, ComboBox4.SelectedIndex, -1, 15, Color.Black, Color.White, "", 15, 5, False)
+                        Dim pic_path As String = My.Computer.FileSystem.SpecialDirectories.MyPictures & "\"
+                        Dim r_to As Int16 = 0, c_to As Int16 = 0
+                        If data_rng.Cells.Count > 1 Then
+                            If i = 0 Then
+                                r_to = 0
+                            Else
+                                ' A multi-cell code area steps by whole cards too. Example: 5-row cards,
+                                ' 1-row gap, i = 1 gives 6. The first card (i = 0) is never offset.
+                                r_to = i * (card_rows + line_rows)
+                            End If
+                            If j = 0 Then
+                                c_to = 0
+                            Else
+                                c_to = j * (card_cols + line_cols)
+                            End If
+                            rng_to = data_rng.Offset(r_to, c_to)
+                        Else
+                            rng_to = data_rng.Offset(i * (card_rows + line_rows), j * (card_cols + line_cols))
+                        End If
+                        export_add_pic(pic_path, qrcode_pic, rng_to, recode)
+                        qrcode_pic.Dispose()
+                    Next
+                Next
+            Finally
+                xlapp.ScreenUpdating = True
+            End Try
             MsgBox("完成！")
         End If
     End Sub
@@ -204,11 +208,11 @@ Public Class 二维码卡片
             line_width = CShort(ComboBox8.Text)
         End If
         ' The picture is shrunk by the margin in total. Example: a 100 x 100 point cell with
-        ' margin 20 gives an 80 x 80 picture. The next two lines then move it to the cell's
-        ' top-left corner.
+        ' margin 20 gives an 80 x 80 picture, placed 10 points in from the cell's top and left
+        ' edges.
         With xlapp.ActiveSheet.Shapes.AddPicture(qrcode_path, True, True, (rng_mark.Left + line_width / 2), (rng_mark.Top + line_width / 2), (rng_mark.Width - line_width), (rng_mark.Height - line_width))
-            .Top = rng_mark.Top
-            .Left = rng_mark.Left
+            .Top = rng_mark.Top + line_width / 2
+            .Left = rng_mark.Left + line_width / 2
             ' Button9 and the regeneration loop find pictures by this name prefix.
             .Name = "卡片Qrcode" & Replace(rng.Address, "$", "")
         End With

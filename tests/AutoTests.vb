@@ -18,9 +18,14 @@ Public Class AutoTests
         Assert.That(Decode(p.Picture), [Is].EqualTo("a|b"))
     End Sub
 
+    ''' <summary>A wrong address is refused; a data source left empty fails a drop-down change with the screen on.</summary>
     <Test>
     Public Sub AWrongAddressIsRefused()
         Answering(Sub() Ribbon.EditBox2.PerformTextChanged("A0"), "OK")
         Assert.That(Messages, [Is].EqualTo({"请输入正确的单元格地址！"}))
+        Ribbon.EditBox2.PerformTextChanged("")
+        Answering(Sub() Ribbon.CheckBox1.PerformClick(), Nothing, Nothing)
+        Assert.Catch(Sub() Ribbon.DropDown1.PerformSelect(1))
+        Assert.That(App.ScreenUpdating)
     End Sub
 End Class

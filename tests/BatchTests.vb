@@ -38,6 +38,28 @@ Public Class BatchTests
         Assert.That(Pictures(App.ActiveSheet), [Is].Empty)
     End Sub
 
+    ''' <summary>A logo picked and then unchecked is not drawn; one that can't be read stops the run with the screen on.</summary>
+    <Test>
+    Public Sub LogoIsDrawnOnlyWhenChecked()
+        App.ActiveSheet.Range("Z100").Value = "A" ' far from the cells whose sizes other tests check
+        App.ActiveSheet.Range("Z100").Select()
+        Dim form = OpenForm(), logo = IO.Path.GetTempFileName()
+        Using red As New Bitmap(40, 40), g = Graphics.FromImage(red)
+            g.Clear(Color.Red)
+            red.Save(logo, Imaging.ImageFormat.Png)
+        End Using
+        form.CheckBox1.Checked = True
+        form.TextBox1.Text = logo
+        form.CheckBox1.Checked = False
+        Answering(Sub() form.Button1.PerformClick(), "No")
+        Dim p As Bitmap = Pictures(App.ActiveSheet).Single().Picture, centre = p.GetPixel(p.Width \ 2, p.Height \ 2)
+        Assert.That(centre.R - centre.G, [Is].LessThan(100), "a red centre")
+        form.CheckBox1.Checked = True
+        form.TextBox1.Text = IO.Path.GetTempFileName()
+        Assert.Catch(Sub() form.Button1.PerformClick())
+        Assert.That(App.ScreenUpdating)
+    End Sub
+
     <Test>
     Public Sub DemoOpensItsWindow()
         OpenForm().Button2.PerformClick()

@@ -42,7 +42,7 @@ Public Class CardTests
 
     ''' <summary>
     ''' A code area of more cells steps by whole cards, as a single cell does; a
-    ''' margin shrinks the picture by its width, at the area's top-left corner.
+    ''' margin shrinks the picture by its width, centred in the area.
     ''' </summary>
     <Test>
     Public Sub AnAreaOfMoreCellsStepsByWholeCards()
@@ -54,7 +54,7 @@ Public Class CardTests
         Answering(Sub() f.Button7.PerformClick(), "OK")
         For Each a In {"B2:C3", "E2:F3", "B6:C7", "E6:F7"}
             Dim area = sheet.Range(a), p = Pictures(sheet).Single(Function(s) s.Name = "卡片Qrcode" & a)
-            Assert.That({p.Left, p.Top, p.Width, p.Height}, [Is].EqualTo({area.Left, area.Top, area.Width - 10, area.Height - 10}).Within(0.01))
+            Assert.That({p.Left, p.Top, p.Width, p.Height}, [Is].EqualTo({area.Left + 5, area.Top + 5, area.Width - 10, area.Height - 10}).Within(0.01))
         Next
     End Sub
 End Class

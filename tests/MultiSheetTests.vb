@@ -16,6 +16,7 @@ Public Class MultiSheetTests
         App.Worksheets(3).Visible = Excel.XlSheetVisibility.xlSheetHidden
         Dim f = Open()
         Answering(Sub() f.Button7.PerformClick(), "OK")
+        Assert.That(App.ScreenUpdating)
         f.TextBox1.Text = "3"
         f.ListBox1.SelectedIndex = 0
         f.Button1.PerformClick()

@@ -9,6 +9,8 @@ Module Program
         addIn.Initialize()
         addIn.FinishInitialization()
         addIn.OnStartup()
+        ' Office keeps running when an add-in's handler throws; the error goes to the terminal.
+        AddHandler Application.ThreadException, Sub(sender, e) Console.Error.WriteLine(e.Exception)
         Application.Run(New ExcelWindow(app, factory.GetRibbonFactory()))
         addIn.OnShutdown()
     End Sub
