@@ -93,6 +93,16 @@ Public MustInherit Class AddInTest
         Return file
     End Function
 
+    ''' <summary>A PNG file of a red square, side pixels wide, to pick as a logo.</summary>
+    Protected Shared Function RedLogo(ByVal side As Integer) As String
+        Dim logo = IO.Path.GetTempFileName()
+        Using red As New Bitmap(side, side), g = Graphics.FromImage(red)
+            g.Clear(Color.Red)
+            red.Save(logo, Imaging.ImageFormat.Png)
+        End Using
+        Return logo
+    End Function
+
     Protected Shared Function Pictures(ByVal sheet As Excel.Worksheet) As List(Of Excel.Shape)
         Return sheet.Shapes.Cast(Of Excel.Shape)().ToList()
     End Function

@@ -43,13 +43,9 @@ Public Class BatchTests
     Public Sub LogoIsDrawnOnlyWhenChecked()
         App.ActiveSheet.Range("Z100").Value = "A" ' far from the cells whose sizes other tests check
         App.ActiveSheet.Range("Z100").Select()
-        Dim form = OpenForm(), logo = IO.Path.GetTempFileName()
-        Using red As New Bitmap(40, 40), g = Graphics.FromImage(red)
-            g.Clear(Color.Red)
-            red.Save(logo, Imaging.ImageFormat.Png)
-        End Using
+        Dim form = OpenForm()
         form.CheckBox1.Checked = True
-        form.TextBox1.Text = logo
+        form.TextBox1.Text = RedLogo(40)
         form.CheckBox1.Checked = False
         Answering(Sub() form.Button1.PerformClick(), "No")
         Dim p As Bitmap = Pictures(App.ActiveSheet).Single().Picture, centre = p.GetPixel(p.Width \ 2, p.Height \ 2)

@@ -24,11 +24,7 @@ Public Class RuleTests
         Dim form As New 速码工具.批量生成
         Dim plain = form.Create_qrcode("logo", "Byte", 4, 0, 3, "", "UTF8", "", 0)
         For Each side In {500, 6}
-            Dim logo = IO.Path.GetTempFileName()
-            Using red As New Bitmap(side, side), g = Graphics.FromImage(red)
-                g.Clear(Color.Red)
-                red.Save(logo, Imaging.ImageFormat.Png)
-            End Using
+            Dim logo = RedLogo(side)
             Dim code As Bitmap = form.Create_qrcode("logo", "Byte", 4, 0, 3, "", "UTF8", logo, 10)
             Dim size = Math.Min(plain.Width \ 4, side), at = CInt((plain.Width - size) / 2) + 10
             Assert.That(code.Size, [Is].EqualTo(plain.Size + New Size(20, 20)))
