@@ -357,7 +357,7 @@ Public Class 二维码卡片
         Return lastresult
     End Function
 
-    Private Sub Form6_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub 二维码卡片_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Index 1 selects level M, and index 0 selects ";" as separator. Fill-cell mode is on, so
         ' the margin controls start disabled.
         ComboBox4.SelectedIndex = 1

@@ -117,7 +117,7 @@ Public Class 批量生成
         new_pic.Left = rng.Offset(, ComboBox1.Text).Left
         new_pic.Top = rng.Offset(, ComboBox1.Text).Top
     End Sub
-    Public Sub Form1_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Public Sub 批量生成_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         ' Defaults: one column to the right, height "50", level L, separator "|".
         ComboBox1.SelectedIndex = 0
         ComboBox2.SelectedIndex = 3
