@@ -56,16 +56,14 @@ Public Class 二维码卡片
                 line_rows = Convert.ToInt16(ComboBox1.Text)
                 line_cols = Convert.ToInt16(ComboBox2.Text)
                 col_cards = Convert.ToInt16(ComboBox3.Text)
-                Dim qrcode_address As String
-                qrcode_address = TextBox2.Text
-                Dim qrcode_rng, data_rng As Excel.Range
+                Dim data_address As String
+                data_address = TextBox2.Text
+                Dim qrcode_rng As Excel.Range
                 xlapp.ActiveSheet.range(TextBox2.Text).select()
-                qrcode_rng = xlapp.Selection
                 xlapp.ActiveSheet.range(TextBox3.Text).select()
-                ' Despite the name, data_rng ends up holding the code cell chosen with Button4
-                ' (TextBox3). Pictures are placed by offsetting this range. The data cells are read
-                ' again inside join_rng from TextBox2.
-                data_rng = xlapp.Selection
+                ' Pictures are placed by offsetting the code cell chosen with Button4 (TextBox3). The
+                ' data cells are read again inside join_rng from TextBox2.
+                qrcode_rng = xlapp.Selection
                 '计算二维码行列数
                 Dim row_cards As Int16
                 ' The card count down the sheet comes from the used range: (used rows + gap) / (card
@@ -82,14 +80,14 @@ Public Class 二维码卡片
                 recode = DateDiff("s", "1970-1-1 0:0:0", Now)
                 For i = 0 To row_cards - 1
                     For j = 0 To col_cards - 1
-                        msg = join_rng(qrcode_address, IIf(ComboBox5.Text = "空格", " ", ComboBox5.Text), i, j, card_rows, card_cols, line_rows, line_cols)
+                        msg = join_rng(data_address, IIf(ComboBox5.Text = "空格", " ", ComboBox5.Text), i, j, card_rows, card_cols, line_rows, line_cols)
                         ' Version -1 lets QRCoder choose the smallest version that fits. The code uses
                         ' 15 pixels per module. An empty icon path means no logo. False draws the
                         ' image without the quiet zone.
                         qrcode_pic = Qrcoderdll_create(msg, ComboBox4.SelectedIndex, -1, 15, Color.Black, Color.White, "", 15, 5, False)
                         Dim pic_path As String = My.Computer.FileSystem.SpecialDirectories.MyPictures & "\"
                         Dim r_to As Int16 = 0, c_to As Int16 = 0
-                        If data_rng.Cells.Count > 1 Then
+                        If qrcode_rng.Cells.Count > 1 Then
                             If i = 0 Then
                                 r_to = 0
                             Else
@@ -102,9 +100,9 @@ Public Class 二维码卡片
                             Else
                                 c_to = j * (card_cols + line_cols)
                             End If
-                            rng_to = data_rng.Offset(r_to, c_to)
+                            rng_to = qrcode_rng.Offset(r_to, c_to)
                         Else
-                            rng_to = data_rng.Offset(i * (card_rows + line_rows), j * (card_cols + line_cols))
+                            rng_to = qrcode_rng.Offset(i * (card_rows + line_rows), j * (card_cols + line_cols))
                         End If
                         export_add_pic(pic_path, qrcode_pic, rng_to, recode)
                         qrcode_pic.Dispose()
