@@ -114,9 +114,8 @@ Public Class 多表生成
     ''' on each sheet. Any earlier "Qrcode" shapes on a sheet are replaced.
     ''' </summary>
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
-        Dim temp_sheet As Excel.Shape
+        Dim temp_shape As Excel.Shape
         Dim qrcode As Bitmap
-        Dim output_path As String
         Dim qr_msg As String
 
         Dim source_rng_add As String
@@ -162,7 +161,6 @@ Public Class 多表生成
             Dim myrng As Excel.Range
 
             qr_msg = ""
-            output_path = DateDiff("s", "1970-1-1 0:0:0", Now)
             For j As Integer = 0 To ListBox2.Items.Count - 1
                 mysheet = xlapp.Worksheets(ListBox2.Items(j))
 
@@ -187,11 +185,11 @@ Public Class 多表生成
                 ' Select and Paste act on the active sheet, so the sheet must be activated first.
                 mysheet.Select()
                 '删除原有二维码
-                For Each temp_sheet In xlapp.ActiveSheet.shapes
+                For Each temp_shape In xlapp.ActiveSheet.shapes
                     ' Only shapes whose name starts with "Qrcode" are removed. The name set below must
                     ' keep this prefix.
-                    If Strings.Left(temp_sheet.name, 6) = "Qrcode" Then
-                        temp_sheet.Delete()
+                    If Strings.Left(temp_shape.name, 6) = "Qrcode" Then
+                        temp_shape.Delete()
                     Else
                     End If
                 Next
@@ -199,9 +197,8 @@ Public Class 多表生成
                 mysheet.Paste()
                 With xlapp.Selection
                     .name = "Qrcode" & xlapp.ActiveSheet.name
-                    ' 1 is xlMoveAndSize, so the picture follows the cell when rows or columns are
-                    ' resized.
-                    .Placement = 1
+                    ' The picture follows the cell when rows or columns are resized.
+                    .Placement = Excel.XlPlacement.xlMoveAndSize
                     ' Unlocking the aspect ratio lets height and width both match the cell, which may
                     ' be merged and not square.
                     .ShapeRange.LockAspectRatio = 0
@@ -252,22 +249,22 @@ Public Class 多表生成
         '调用外部Dll生成二维码
         Select Case corect_level_index
             Case 0
-                data = generator.CreateQrCode(msg, QRCoder.QRCodeGenerator.ECCLevel.L, True, True, QRCoder.QRCodeGenerator.EciMode.Utf8, CInt(version))
+                data = generator.CreateQrCode(msg, QRCoder.QRCodeGenerator.ECCLevel.L, True, True, QRCoder.QRCodeGenerator.EciMode.Utf8, version)
             Case 1
-                data = generator.CreateQrCode(msg, QRCoder.QRCodeGenerator.ECCLevel.M, True, True, QRCoder.QRCodeGenerator.EciMode.Utf8, CInt(version))
+                data = generator.CreateQrCode(msg, QRCoder.QRCodeGenerator.ECCLevel.M, True, True, QRCoder.QRCodeGenerator.EciMode.Utf8, version)
             Case 2
-                data = generator.CreateQrCode(msg, QRCoder.QRCodeGenerator.ECCLevel.Q, True, True, QRCoder.QRCodeGenerator.EciMode.Utf8, CInt(version))
+                data = generator.CreateQrCode(msg, QRCoder.QRCodeGenerator.ECCLevel.Q, True, True, QRCoder.QRCodeGenerator.EciMode.Utf8, version)
             Case 3
-                data = generator.CreateQrCode(msg, QRCoder.QRCodeGenerator.ECCLevel.H, True, True, QRCoder.QRCodeGenerator.EciMode.Utf8, CInt(version))
+                data = generator.CreateQrCode(msg, QRCoder.QRCodeGenerator.ECCLevel.H, True, True, QRCoder.QRCodeGenerator.EciMode.Utf8, version)
         End Select
 
         Dim qrCode As New QRCoder.QRCode(data)
 
         If icon_path <> "" Then
             Dim logo As New Bitmap(icon_path)
-            Return qrCode.GetGraphic(CInt(pixel), forecolor, backcolor, logo, icon_size, icon_border, white_edge)
+            Return qrCode.GetGraphic(pixel, forecolor, backcolor, logo, icon_size, icon_border, white_edge)
         Else
-            Return qrCode.GetGraphic(CInt(pixel), forecolor, backcolor, white_edge)
+            Return qrCode.GetGraphic(pixel, forecolor, backcolor, white_edge)
         End If
     End Function
 

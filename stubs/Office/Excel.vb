@@ -8,6 +8,11 @@ Namespace Microsoft.Office.Interop.Excel
         xlSheetVisible = -1
     End Enum
 
+    Public Enum XlPlacement
+        xlMoveAndSize = 1
+        xlMove = 2
+    End Enum
+
     Public Class Application
         Public Event SheetChange(ByVal Sh As Object, ByVal Target As Range)
         Public Property ScreenUpdating As Boolean = True
@@ -509,7 +514,7 @@ Namespace Microsoft.Office.Interop.Excel
         Public Property Top As Single
         Public Property Width As Single
         Public Property Height As Single
-        Public Property Placement As Integer = 2
+        Public Property Placement As XlPlacement = XlPlacement.xlMove
         Public ReadOnly Property ShapeRange As New ShapeRange
         ''' <summary>The picture itself, as the sheet shows it (the stand-in's own member).</summary>
         Public Property Picture As Image
