@@ -50,7 +50,7 @@ Public Class 批量生成
         ' hold data.
         rng = xlapp.Intersect(xlapp.Selection, xlapp.ActiveSheet.UsedRange)
         Dim rng_cols As Short = rng.Columns.Count
-        biaoti = IIf(CheckBox2.Checked = True, True, False)
+        biaoti = CheckBox2.Checked
         ' Margin in pixels on each side; 0 means Create_qrcode adds no margin.
         Dim biankuang As Short = IIf(CheckBox3.Checked = True, ComboBox3.Text, 0)
 
@@ -80,7 +80,7 @@ Public Class 批量生成
         End Try
 
 
-        msgbox_result = MsgBox("所有二维码保存在以下路径" & Chr(13) & Chr(10) & mypicture_path & "二维码" & Chr(13) & Chr(10) & "打开查看吗？", MsgBoxStyle.YesNo)
+        msgbox_result = MsgBox("所有二维码保存在以下路径" & vbCrLf & mypicture_path & "二维码" & vbCrLf & "打开查看吗？", MsgBoxStyle.YesNo)
         If msgbox_result = MsgBoxResult.Yes Then
             Dim shellstr As String = "explorer " & mypicture_path & "二维码" & "\" & thisnowtime
             Shell(shellstr, AppWinStyle.NormalFocus)
@@ -172,13 +172,13 @@ Public Class 批量生成
             ' e.g. a 200 px code and a 500 px logo give 50 x 50 at (75, 75).
             Dim QrLogoImgWidth As Integer = Math.Min(Int(img.Width / 4), Pic.Width)
             Dim QRLogoImgHeight As Integer = Math.Min(Int(img.Height / 4), Pic.Height)
-            Dim Qrlogotop As Integer = ((img.Width - QrLogoImgWidth) / 2)
-            Dim Qrlogoleft As Integer = ((img.Height - QRLogoImgHeight) / 2)
+            Dim Qrlogoleft As Integer = ((img.Width - QrLogoImgWidth) / 2)
+            Dim Qrlogotop As Integer = ((img.Height - QRLogoImgHeight) / 2)
             Dim QrLogoImg As Image = ResizeImage(Pic, QrLogoImgWidth, QRLogoImgHeight)
 
             Dim g As Graphics = Graphics.FromImage(img)
             g.DrawImage(img, 0, 0, img.Width, img.Height)
-            g.DrawImage(QrLogoImg, Qrlogotop, Qrlogoleft, QrLogoImgWidth, QRLogoImgHeight)
+            g.DrawImage(QrLogoImg, Qrlogoleft, Qrlogotop, QrLogoImgWidth, QRLogoImgHeight)
             g.Dispose()
             QrLogoImg.Dispose()
             Pic.Dispose()
