@@ -398,7 +398,7 @@ Public Class Ribbon1
         System.IO.File.Delete(mypicture_path)
         sps.Name = qrnum & timestam & ".jpg"
     End Sub
-    Function getcorrectlevel(ByVal strr As String) As String
+    Function getcorrectlevel(ByVal strr As String) As Short
         Dim correct_level As Short = 1
 
 

@@ -314,9 +314,9 @@ Public Class 多表生成
 
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         '查看演示
-        Dim mysample_form_p5 = New Form8
-        mysample_form_p5.Show()
-        mysample_form_p5.TopMost = True
+        Dim mysample_form = New Form8
+        mysample_form.Show()
+        mysample_form.TopMost = True
 
     End Sub
 End Class

@@ -416,9 +416,9 @@ Public Class 批量生成
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim p21 As New 批量生成演示
-        p21.Show()
-        p21.TopMost = True
+        Dim mysample_form As New 批量生成演示
+        mysample_form.Show()
+        mysample_form.TopMost = True
     End Sub
 
     Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox3.CheckedChanged

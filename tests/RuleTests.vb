@@ -36,7 +36,7 @@ Public Class RuleTests
     <Test>
     Public Sub RibbonMapsItsDropDownsAndJoinsNonEmptyCells()
         Assert.That({"换行符", "", "无", "空格", "@"}.Select(AddressOf Ribbon.getsplit_str), [Is].EqualTo({vbCrLf, "", "", " ", "@"}))
-        Assert.That({"L7%", "M15%", "Q25%", "H30%", "?"}.Select(AddressOf Ribbon.getcorrectlevel), [Is].EqualTo({"0", "1", "2", "3", "1"}))
+        Assert.That({"L7%", "M15%", "Q25%", "H30%", "?"}.Select(AddressOf Ribbon.getcorrectlevel), [Is].EqualTo({0, 1, 2, 3, 1}))
         App.ActiveSheet.Range("A1").Value = "a"
         App.ActiveSheet.Range("A3").Value = "b"
         Assert.That(Ribbon.join_rng("A1:A3", vbCrLf), [Is].EqualTo("a" & vbCrLf & "b"))
