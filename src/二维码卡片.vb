@@ -59,7 +59,6 @@ Public Class 二维码卡片
                 Dim data_address As String
                 data_address = TextBox2.Text
                 Dim qrcode_rng As Excel.Range
-                xlapp.ActiveSheet.range(TextBox2.Text).select()
                 xlapp.ActiveSheet.range(TextBox3.Text).select()
                 ' Pictures are placed by offsetting the code cell chosen with Button4 (TextBox3). The
                 ' data cells are read again inside join_rng from TextBox2.
