@@ -78,31 +78,35 @@ Public Class 批量生成卡片
                 End If
             End If
 
+            ' Screen updating comes back on after the last card, or when an error stops the run.
             xlapp.ScreenUpdating = False
-            Dim card_rng As Excel.Range
-            card_rng = xlapp.ActiveSheet.range(TextBox1.Text)
-            Dim card_rows, card_cols, line_rows, line_cols, col_cards As Int16
-            card_rows = card_rng.Rows.Count
-            card_cols = card_rng.Columns.Count
-            line_rows = Convert.ToInt16(ComboBox1.Text)
-            line_cols = Convert.ToInt16(ComboBox2.Text)
-            col_cards = Convert.ToInt16(ComboBox3.Text)
-            ' The data cells in the order they were picked; the n-th takes column n of the table.
-            Dim addressarray = Split(TextBox2.Text, ",")
-            Dim r_to, c_to As Int16
-            ' Card k (one per table row) goes to card row k \ col_cards and card column k Mod
-            ' col_cards, as 二维码卡片 places its codes.
-            For k = 0 To table_rng.Rows.Count - 1
-                r_to = (k \ col_cards) * (card_rows + line_rows)
-                c_to = (k Mod col_cards) * (card_cols + line_cols)
-                If k > 0 Then
-                    card_rng.Copy(card_rng.Offset(r_to, c_to))
-                End If
-                For n = 0 To UBound(addressarray)
-                    xlapp.ActiveSheet.range(addressarray(n)).Offset(r_to, c_to).Value = table_rng.Cells(k + 1, n + 1).Value
+            Try
+                Dim card_rng As Excel.Range
+                card_rng = xlapp.ActiveSheet.range(TextBox1.Text)
+                Dim card_rows, card_cols, line_rows, line_cols, col_cards As Int16
+                card_rows = card_rng.Rows.Count
+                card_cols = card_rng.Columns.Count
+                line_rows = Convert.ToInt16(ComboBox1.Text)
+                line_cols = Convert.ToInt16(ComboBox2.Text)
+                col_cards = Convert.ToInt16(ComboBox3.Text)
+                ' The data cells in the order they were picked; the n-th takes column n of the table.
+                Dim addressarray = Split(TextBox2.Text, ",")
+                Dim r_to, c_to As Int16
+                ' Card k (one per table row) goes to card row k \ col_cards and card column k Mod
+                ' col_cards, as 二维码卡片 places its codes.
+                For k = 0 To table_rng.Rows.Count - 1
+                    r_to = (k \ col_cards) * (card_rows + line_rows)
+                    c_to = (k Mod col_cards) * (card_cols + line_cols)
+                    If k > 0 Then
+                        card_rng.Copy(card_rng.Offset(r_to, c_to))
+                    End If
+                    For n = 0 To UBound(addressarray)
+                        xlapp.ActiveSheet.range(addressarray(n)).Offset(r_to, c_to).Value = table_rng.Cells(k + 1, n + 1).Value
+                    Next
                 Next
-            Next
-            xlapp.ScreenUpdating = True
+            Finally
+                xlapp.ScreenUpdating = True
+            End Try
             MsgBox("完成！")
         End If
     End Sub

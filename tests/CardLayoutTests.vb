@@ -31,6 +31,7 @@ Public Class CardLayoutTests
         Assert.That(Pictures(sheet).Select(Function(p) Decode(p.Picture)).Take(3), [Is].EqualTo({"张三;001", "李四;002", "王五;003"}))
     End Sub
 
+    ''' <summary>Missing input stops before the count; a gap that is not a number fails with the screen on.</summary>
     <Test>
     Public Sub MissingInputStopsBeforeTheCount()
         Dim f = OpenForm()
@@ -39,6 +40,12 @@ Public Class CardLayoutTests
         Answering(Sub() f.Button4.PerformClick(), "OK")
         Assert.That(Messages, [Is].EqualTo({"请选择数据源区域！", "请选择卡片间隔行数！"}))
         Assert.That(TrialCount, [Is].EqualTo(1))
+        f.ComboBox1.Text = "a" : f.ComboBox2.Text = "0" : f.ComboBox3.Text = "1"
+        Answering(Sub()
+                      f.Button1.PerformClick() : f.Button2.PerformClick() : f.Button3.PerformClick()
+                  End Sub, "A1", "A1", "A1")
+        Assert.Catch(Sub() f.Button4.PerformClick())
+        Assert.That(App.ScreenUpdating)
     End Sub
 
     <Test>
